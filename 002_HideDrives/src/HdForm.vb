@@ -1,0 +1,128 @@
+Option Explicit On
+
+Public Class HdForm
+
+    ''' <summary>
+    ''' PrLabel is never shown; it keeps the last status so that moving back over the form puts it
+    ''' into the visible HSLabel after a button's help text.
+    ''' </summary>
+    Private Sub HdForm_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
+        HSLabel.Text = PrLabel.Text
+    End Sub
+
+    Private Sub HdButton_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles HdButton.MouseMove
+        HSLabel.Text = "HELP: Hide The Specified Drive.  "
+    End Sub
+
+    Private Sub ShButton_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ShButton.MouseMove
+        HSLabel.Text = "HELP: Show The Specified Drive.  "
+    End Sub
+
+    Private Sub ApImd_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles ApImd.MouseHover
+        HSLabel.Text = "NOTE: Explorer Will Restart.        "
+    End Sub
+
+    Private Sub HideButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HdButton.Click
+
+        Dim run, ldata, temp As Long
+        Dim pos, sel As Integer
+        Dim selectdrive As String = CStr(DSList.SelectedItem)
+
+        sel = DSList.SelectedIndex
+        If sel <> -1 Then
+            pos = sel
+            ' The list index is the bit number: A: is bit 0, Z: is bit 25, and "All Drives" at
+            ' index 26 gives 2^26 = 67108864.
+            run = 2.0 ^ sel
+
+            ' A missing NoDrives value reads as 0, meaning no drive is hidden.
+            ldata = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Policies\Explorer", "NoDrives", 0)
+            temp = ldata
+
+            ' Shifts right sel times so that bit sel ends up at the bottom; e.g. NoDrives 12 with
+            ' C: (sel 2) gives 3, which is odd, so C: is hidden.
+            Do While pos > 0
+                temp = temp \ 2
+                pos -= 1
+            Loop
+
+            If temp Mod 2 <> 0 Then
+                If sel = 26 Then
+                    PrLabel.Text = selectdrive + " Are Already Hidden.    "
+                Else
+                    PrLabel.Text = "Drive " + selectdrive + " Is Already Hidden.          "
+                End If
+            Else
+                ' Reached only when the bit is clear, so adding sets just that bit with no carry.
+                ldata += run
+
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Policies\Explorer", "NoDrives", ldata, Microsoft.Win32.RegistryValueKind.DWord)
+                If sel = 26 Then
+                    PrLabel.Text = "Status: " + selectdrive + " Are Hidden.   "
+                Else
+                    PrLabel.Text = "Status: Drive " + selectdrive + " Is Now Hidden.    "
+                End If
+
+                If ApImd.Checked = True Then
+                    ' Ends every Explorer process so the shell restarts and the change takes
+                    ' effect.
+                    For Each runExplorer As Process In Process.GetProcessesByName("Explorer")
+                        runExplorer.Kill()
+                    Next
+                End If
+            End If
+        Else
+            PrLabel.Text = "HELP: Please Select A Drive.        "
+        End If
+
+    End Sub
+
+    Private Sub ShowButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShButton.Click
+
+        Dim run, ldata, temp As Long
+        Dim pos, sel As Integer
+        Dim selectdrive As String = CStr(DSList.SelectedItem)
+
+        sel = DSList.SelectedIndex
+        If sel <> -1 Then
+            pos = sel
+            run = 2.0 ^ sel
+
+            ldata = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Policies\Explorer", "NoDrives", 0)
+            temp = ldata
+
+            Do While pos > 0
+                temp = temp \ 2
+                pos -= 1
+            Loop
+
+            If temp Mod 2 = 0 Then
+                If sel = 26 Then
+                    PrLabel.Text = selectdrive + " Are Already Visible.     "
+                Else
+                    PrLabel.Text = "Drive " + selectdrive + " Is Already Visible.           "
+                End If
+            Else
+                ' Reached only when the bit is set, so subtracting clears just that bit.
+                ldata -= run
+
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Policies\Explorer", "NoDrives", ldata, Microsoft.Win32.RegistryValueKind.DWord)
+                If sel = 26 Then
+                    PrLabel.Text = "Status: " + selectdrive + " Are Visible.  "
+                Else
+                    PrLabel.Text = "Status: Drive " + selectdrive + " Is Now Visible.     "
+                End If
+
+                If ApImd.Checked = True Then
+                    For Each runExplorer As Process In Process.GetProcessesByName("Explorer")
+                        runExplorer.Kill()
+                    Next
+                End If
+            End If
+        Else
+            PrLabel.Text = "HELP: Please Select A Drive.        "
+        End If
+
+    End Sub
+
+End Class
