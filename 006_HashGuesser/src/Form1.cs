@@ -24,7 +24,7 @@ namespace HashGuesser
         /// as most likely.
         /// </summary>
         string[] chars64 = { "SHA-256 (Most Likely)", "Gost", "Snefru" };
-        string[] chars96 = { "SHA-386", "Whirlpool" };
+        string[] chars96 = { "SHA-384", "Whirlpool" };
         string[] chars128 = { "SHA-512" };
 
         /// <summary>
