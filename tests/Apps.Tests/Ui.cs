@@ -44,6 +44,18 @@ namespace Apps.Tests
             return messages;
         }
 
+        /// <summary>The checkout's root, where Apps.sln is.</summary>
+        public static string Root
+        {
+            get
+            {
+                var dir = new System.IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory);
+                while (!System.IO.File.Exists(System.IO.Path.Combine(dir.FullName, "Apps.sln")))
+                    dir = dir.Parent;
+                return dir.FullName;
+            }
+        }
+
         public static T Find<T>(Control parent, string name) where T : Control
         {
             return (T)parent.Controls.Find(name, true).Single();
