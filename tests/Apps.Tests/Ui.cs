@@ -44,6 +44,23 @@ namespace Apps.Tests
             return messages;
         }
 
+        /// <summary>
+        /// Answers a common dialog OK with value in its property of that name, as a user's pick
+        /// and OK would.
+        /// </summary>
+        public static Action<Form> Answer(string property, object value)
+        {
+            return dialog =>
+            {
+                var owner = dialog.GetType().GetField("owner", BindingFlags.NonPublic | BindingFlags.Instance);
+                if (owner == null)
+                    return;
+                object common = owner.GetValue(dialog);
+                common.GetType().GetProperty(property).SetValue(common, value);
+                dialog.DialogResult = DialogResult.OK;
+            };
+        }
+
         /// <summary>The checkout's root, where Apps.sln is.</summary>
         public static string Root
         {
