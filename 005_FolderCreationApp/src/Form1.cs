@@ -317,30 +317,30 @@ namespace FolderCreationApp
                                 {
                                     WriteToLog(MarchingDate.ToString("yyyyMM") + " - created");
                                 }
-                                if (!Directory.Exists(app_basepath + "\\" + MarchingDate.ToString("yyyyMM") + "\\" + MarchingDate.ToString("dd")))
+                                if (!Directory.Exists(app_basepath + "\\" + MarchingDate.ToString("yyyyMM") + "\\" + prepend + MarchingDate.ToString("dd") + append))
                                 {
                                     Directory.CreateDirectory(app_basepath + "\\" + MarchingDate.ToString("yyyyMM") + "\\" + prepend + MarchingDate.ToString("dd") + append);
                                     if (writetolog)
                                     {
-                                        WriteToLog(MarchingDate.DayOfWeek.ToString().Substring(0, 1) + " : " + MarchingDate.ToString("dd") + " - created");
+                                        WriteToLog(MarchingDate.DayOfWeek.ToString().Substring(0, 1) + " : " + MarchingDate.ToString("yyyyMM") + "\\" + prepend + MarchingDate.ToString("dd") + append + " - created");
                                     }
                                 }
                                 else
                                 {
                                     if (writetolog)
                                     {
-                                        WriteToLog(MarchingDate.DayOfWeek.ToString().Substring(0, 1) + " : " + prepend + MarchingDate.ToString("dd") + append + " - existed");
+                                        WriteToLog(MarchingDate.DayOfWeek.ToString().Substring(0, 1) + " : " + MarchingDate.ToString("yyyyMM") + "\\" + prepend + MarchingDate.ToString("dd") + append + " - existed");
                                     }
                                 }
                             }
                             else
                             {
-                                if (!Directory.Exists(app_basepath + "\\" + MarchingDate.ToString("yyyyMM") + "\\" + MarchingDate.ToString("dd")))
+                                if (!Directory.Exists(app_basepath + "\\" + MarchingDate.ToString("yyyyMM") + "\\" + prepend + MarchingDate.ToString("dd") + append))
                                 {
                                     Directory.CreateDirectory(app_basepath + "\\" + MarchingDate.ToString("yyyyMM") + "\\" + prepend + MarchingDate.ToString("dd") + append);
                                     if (writetolog)
                                     {
-                                        WriteToLog(MarchingDate.DayOfWeek.ToString().Substring(0, 1) + " : " + prepend + MarchingDate.ToString("yyyyMM") + "\\" + prepend + MarchingDate.ToString("dd") + append + " - created");
+                                        WriteToLog(MarchingDate.DayOfWeek.ToString().Substring(0, 1) + " : " + MarchingDate.ToString("yyyyMM") + "\\" + prepend + MarchingDate.ToString("dd") + append + " - created");
                                     }
                                 }
                                 else
@@ -363,7 +363,7 @@ namespace FolderCreationApp
                                 {
                                     WriteToLog(MarchingDate.ToString("yyyy") + " - created");
                                 }
-                                if (!Directory.Exists(app_basepath + "\\" + MarchingDate.ToString("yyyy") + "\\" + MarchingDate.ToString("MMdd")))
+                                if (!Directory.Exists(app_basepath + "\\" + MarchingDate.ToString("yyyy") + "\\" + prepend + MarchingDate.ToString("MMdd") + append))
                                 {
                                     Directory.CreateDirectory(app_basepath + "\\" + MarchingDate.ToString("yyyy") + "\\" + prepend + MarchingDate.ToString("MMdd") + append);
                                     if (writetolog)
@@ -381,7 +381,7 @@ namespace FolderCreationApp
                             }
                             else
                             {
-                                if (!Directory.Exists(app_basepath + "\\" + MarchingDate.ToString("yyyy") + "\\" + MarchingDate.ToString("MMdd")))
+                                if (!Directory.Exists(app_basepath + "\\" + MarchingDate.ToString("yyyy") + "\\" + prepend + MarchingDate.ToString("MMdd") + append))
                                 {
                                     Directory.CreateDirectory(app_basepath + "\\" + MarchingDate.ToString("yyyy") + "\\" + prepend + MarchingDate.ToString("MMdd") + append);
                                     if (writetolog)
@@ -464,25 +464,7 @@ namespace FolderCreationApp
                                     {
                                         WriteToLog(MarchingDate.ToString("yyyy") + "\\" + MarchingDate.ToString("MM") + " - created");
                                     }
-                                    if (!Directory.Exists(app_basepath + "\\" + MarchingDate.ToString("yyyy") + "\\" + MarchingDate.ToString("MM") + "\\" + MarchingDate.ToString("dd")))
-                                    {
-                                        Directory.CreateDirectory(app_basepath + "\\" + MarchingDate.ToString("yyyy") + "\\" + MarchingDate.ToString("MM") + "\\" + prepend + MarchingDate.ToString("dd") + append);
-                                        if (writetolog)
-                                        {
-                                            WriteToLog(MarchingDate.DayOfWeek.ToString().Substring(0, 1) + " : " + MarchingDate.ToString("yyyy") + "\\" + MarchingDate.ToString("MM") + "\\" + MarchingDate.ToString("dd") + " - created");
-                                        }
-                                    }
-                                    else
-                                    {
-                                        if (writetolog)
-                                        {
-                                            WriteToLog(MarchingDate.DayOfWeek.ToString().Substring(0, 1) + " : " + MarchingDate.ToString("yyyy") + "\\" + MarchingDate.ToString("MM") + "\\" + MarchingDate.ToString("dd") + " - existed");
-                                        }
-                                    }
-                                }
-                                else
-                                {
-                                    if (!Directory.Exists(app_basepath + "\\" + MarchingDate.ToString("yyyy") + "\\" + MarchingDate.ToString("MM") + "\\" + MarchingDate.ToString("dd")))
+                                    if (!Directory.Exists(app_basepath + "\\" + MarchingDate.ToString("yyyy") + "\\" + MarchingDate.ToString("MM") + "\\" + prepend + MarchingDate.ToString("dd") + append))
                                     {
                                         Directory.CreateDirectory(app_basepath + "\\" + MarchingDate.ToString("yyyy") + "\\" + MarchingDate.ToString("MM") + "\\" + prepend + MarchingDate.ToString("dd") + append);
                                         if (writetolog)
@@ -494,7 +476,25 @@ namespace FolderCreationApp
                                     {
                                         if (writetolog)
                                         {
-                                            WriteToLog(MarchingDate.DayOfWeek.ToString().Substring(0, 1) + " : " + MarchingDate.ToString("yyyy") + "\\" + MarchingDate.ToString("MM") + "\\" + MarchingDate.ToString("dd") + " - existed");
+                                            WriteToLog(MarchingDate.DayOfWeek.ToString().Substring(0, 1) + " : " + MarchingDate.ToString("yyyy") + "\\" + MarchingDate.ToString("MM") + "\\" + prepend + MarchingDate.ToString("dd") + append + " - existed");
+                                        }
+                                    }
+                                }
+                                else
+                                {
+                                    if (!Directory.Exists(app_basepath + "\\" + MarchingDate.ToString("yyyy") + "\\" + MarchingDate.ToString("MM") + "\\" + prepend + MarchingDate.ToString("dd") + append))
+                                    {
+                                        Directory.CreateDirectory(app_basepath + "\\" + MarchingDate.ToString("yyyy") + "\\" + MarchingDate.ToString("MM") + "\\" + prepend + MarchingDate.ToString("dd") + append);
+                                        if (writetolog)
+                                        {
+                                            WriteToLog(MarchingDate.DayOfWeek.ToString().Substring(0, 1) + " : " + MarchingDate.ToString("yyyy") + "\\" + MarchingDate.ToString("MM") + "\\" + prepend + MarchingDate.ToString("dd") + append + " - created");
+                                        }
+                                    }
+                                    else
+                                    {
+                                        if (writetolog)
+                                        {
+                                            WriteToLog(MarchingDate.DayOfWeek.ToString().Substring(0, 1) + " : " + MarchingDate.ToString("yyyy") + "\\" + MarchingDate.ToString("MM") + "\\" + prepend + MarchingDate.ToString("dd") + append + " - existed");
                                         }
                                     }
                                 }

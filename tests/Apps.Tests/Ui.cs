@@ -57,6 +57,10 @@ namespace Apps.Tests
                     return;
                 object common = owner.GetValue(dialog);
                 common.GetType().GetProperty(property).SetValue(common, value);
+                // Mono's file dialog takes any close but its own OK button's for Cancel; that
+                // button marks the close as its own with this field.
+                if (common is FileDialog)
+                    typeof(FileDialog).GetField("disable_form_closed_event", BindingFlags.NonPublic | BindingFlags.Instance).SetValue(common, true);
                 dialog.DialogResult = DialogResult.OK;
             };
         }
