@@ -24,37 +24,29 @@ Public Class HdForm
 
     Private Sub HideButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HdButton.Click
 
-        Dim run, ldata, temp As Long
-        Dim pos, sel As Integer
+        Dim run, ldata As Long
+        Dim sel As Integer
         Dim selectdrive As String = CStr(DSList.SelectedItem)
 
         sel = DSList.SelectedIndex
         If sel <> -1 Then
-            pos = sel
             ' The list index is the bit number: A: is bit 0, Z: is bit 25, and "All Drives" at
-            ' index 26 gives 2^26 = 67108864.
+            ' index 26 stands for all of them, bits 0 to 25: 2^26 - 1 = 67108863.
             run = 2.0 ^ sel
+            If sel = 26 Then run -= 1
 
             ' A missing NoDrives value reads as 0, meaning no drive is hidden.
             ldata = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Policies\Explorer", "NoDrives", 0)
-            temp = ldata
 
-            ' Shifts right sel times so that bit sel ends up at the bottom; e.g. NoDrives 12 with
-            ' C: (sel 2) gives 3, which is odd, so C: is hidden.
-            Do While pos > 0
-                temp = temp \ 2
-                pos -= 1
-            Loop
-
-            If temp Mod 2 <> 0 Then
+            ' Hidden when every bit of run is set; e.g. NoDrives 12 with C: (run 4) is hidden.
+            If (ldata And run) = run Then
                 If sel = 26 Then
                     PrLabel.Text = selectdrive + " Are Already Hidden.    "
                 Else
                     PrLabel.Text = "Drive " + selectdrive + " Is Already Hidden.          "
                 End If
             Else
-                ' Reached only when the bit is clear, so adding sets just that bit with no carry.
-                ldata += run
+                ldata = ldata Or run
 
                 My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Policies\Explorer", "NoDrives", ldata, Microsoft.Win32.RegistryValueKind.DWord)
                 If sel = 26 Then
@@ -79,32 +71,25 @@ Public Class HdForm
 
     Private Sub ShowButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShButton.Click
 
-        Dim run, ldata, temp As Long
-        Dim pos, sel As Integer
+        Dim run, ldata As Long
+        Dim sel As Integer
         Dim selectdrive As String = CStr(DSList.SelectedItem)
 
         sel = DSList.SelectedIndex
         If sel <> -1 Then
-            pos = sel
             run = 2.0 ^ sel
+            If sel = 26 Then run -= 1
 
             ldata = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Policies\Explorer", "NoDrives", 0)
-            temp = ldata
 
-            Do While pos > 0
-                temp = temp \ 2
-                pos -= 1
-            Loop
-
-            If temp Mod 2 = 0 Then
+            If (ldata And run) = 0 Then
                 If sel = 26 Then
                     PrLabel.Text = selectdrive + " Are Already Visible.     "
                 Else
                     PrLabel.Text = "Drive " + selectdrive + " Is Already Visible.           "
                 End If
             Else
-                ' Reached only when the bit is set, so subtracting clears just that bit.
-                ldata -= run
+                ldata = ldata And Not run
 
                 My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Policies\Explorer", "NoDrives", ldata, Microsoft.Win32.RegistryValueKind.DWord)
                 If sel = 26 Then

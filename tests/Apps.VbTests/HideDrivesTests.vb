@@ -59,11 +59,15 @@ Public Class HideDrivesTests
     End Sub
 
     <Fact>
-    Public Sub AllDrivesUseBit26AndTheirOwnWording()
+    Public Sub AllDrivesHideAndShowEveryDriveWithTheirOwnWording()
+        Press("HdButton", 2)
         Assert.Equal("Status: All Drives Are Hidden.", Press("HdButton", 26))
-        Assert.Equal(1 << 26, NoDrives())
+        Assert.Equal((1 << 26) - 1, NoDrives())
         Assert.Equal("All Drives Are Already Hidden.", Press("HdButton", 26))
+        Assert.Equal("Drive Z: Is Already Hidden.", Press("HdButton", 25))
+        Press("ShButton", 3)
         Assert.Equal("Status: All Drives Are Visible.", Press("ShButton", 26))
+        Assert.Equal(0, NoDrives())
         Assert.Equal("All Drives Are Already Visible.", Press("ShButton", 26))
         Assert.Equal(0, NoDrives())
     End Sub
