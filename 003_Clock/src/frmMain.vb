@@ -6,9 +6,8 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        ' TimeOfDay is a TimeSpan, so this shows hh:mm:ss plus seven fractional digits when they
-        ' are non-zero, e.g. 14:05:09.1234567.
-        lblKlok.Text = Date.Now.TimeOfDay.ToString
+        ' Whole seconds only, e.g. 14:05:09, so the time fits the label.
+        lblKlok.Text = Date.Now.TimeOfDay.ToString("hh\:mm\:ss")
     End Sub
 
     Private Sub Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExit.Click
@@ -48,8 +47,8 @@ Partial Public Class frmMain
             Me.Size = New Size(176, 220)
         Else
             mnuICalendar.Checked = False
-            ' A height of 48 ends above the calendar at y=57, so this size hides it.
-            Me.Size = New Size(168, 48)
+            ' The designed client size: it holds the time and ends above the calendar at y=57.
+            Me.ClientSize = New Size(181, 54)
         End If
 
     End Sub

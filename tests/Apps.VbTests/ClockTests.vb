@@ -24,7 +24,9 @@ Public Class ClockTests
         Assert.True(timer.Enabled)
         Assert.Equal(1000, timer.Interval)
         Raise(timer, "OnTick", EventArgs.Empty)
-        Dim shown As TimeSpan = TimeSpan.Parse(Find(Of Label)(form, "lblKlok").Text)
+        Dim text As String = Find(Of Label)(form, "lblKlok").Text
+        Assert.Matches("^\d\d:\d\d:\d\d$", text)
+        Dim shown As TimeSpan = TimeSpan.Parse(text)
         Assert.InRange((Date.Now.TimeOfDay - shown).TotalSeconds, 0, 2)
     End Sub
 
@@ -46,7 +48,7 @@ Public Class ClockTests
         Assert.Equal(New Size(176, 220), form.Size)
         Assert.True(Menu("mnuICalendar").Checked)
         Menu("mnuICalendar").PerformClick()
-        Assert.Equal(New Size(168, 48), form.Size)
+        Assert.Equal(New Size(181, 54), form.ClientSize)
         Assert.False(Menu("mnuICalendar").Checked)
     End Sub
 
