@@ -7,7 +7,7 @@ namespace WindowsFormsApplication1
     public partial class Form1 : Form
     {
         private bool createfiles;
-        private int count;
+        private long count;
         private int endnum;
         public Form1()
         {
@@ -70,27 +70,38 @@ namespace WindowsFormsApplication1
                 count = Convert.ToInt32(txtStartNum.Text);
                 endnum = Convert.ToInt32(txtEndNum.Text);
             }
-            catch(FormatException)
+            catch(Exception ex) when (ex is FormatException || ex is OverflowException)
             {
                 MessageBox.Show("Please enter integers only for the start and end numbers.", "Error");
                 return;
             }
+            // An unticked prefix or suffix is left out, whatever its disabled box still holds.
+            string prefix = chkEnablePre.Checked ? txtPre.Text : "";
+            string suffix = chkEnableSuf.Checked ? txtSuf.Text : "";
             // If the start number is greater than the end number, nothing is created and the
             // report shows 0.
-            while (count <= endnum)
+            try
             {
-                if (!createfiles)
+                while (count <= endnum)
                 {
-                    Directory.CreateDirectory(txtPre.Text + count + txtSuf.Text);
-                    count += 1;
+                    if (!createfiles)
+                    {
+                        Directory.CreateDirectory(prefix + count + suffix);
+                        count += 1;
+                    }
+                    else
+                    {
+                        string fileToWrite = prefix + count + suffix + "." + txtExt.Text;
+                        // Closing the returned stream releases the handle and leaves the file empty.
+                        File.Create(fileToWrite).Close();
+                        count += 1;
+                    }
                 }
-                else
-                {
-                    string fileToWrite = txtPre.Text + count + txtSuf.Text + "." + txtExt.Text;
-                    // Closing the returned stream releases the handle and leaves the file empty.
-                    File.Create(fileToWrite).Close();
-                    count += 1;
-                }
+            }
+            catch(Exception ex) when (ex is IOException || ex is UnauthorizedAccessException || ex is ArgumentException || ex is NotSupportedException)
+            {
+                MessageBox.Show(ex.Message, "Error");
+                return;
             }
             // The count of created items is the loop counter minus the start number, e.g. start 3,
             // end 7 leaves count at 8, so 8 - 3 = 5.

@@ -59,6 +59,8 @@ namespace Apps.Tests
             Assert.Equal(new[] { "a3b", "a4b", "a5b", "a6b", "a7b" }, Directory.GetDirectories(folder).Select(Path.GetFileName).OrderBy(name => name));
             Ui.Find<CheckBox>(form, "chkEnablePre").Checked = false;
             Assert.False(Ui.Find<TextBox>(form, "txtPre").Enabled);
+            Assert.Equal("Operation Complete\r\n1 folders created.", Create("8", "8"));
+            Assert.True(Directory.Exists(Path.Combine(folder, "8b")));
         }
 
         [Fact]
@@ -87,7 +89,18 @@ namespace Apps.Tests
             ChooseFolder();
             Assert.Equal("Please enter integers only for the start and end numbers.", Create("x", "2"));
             Assert.Equal("Please enter integers only for the start and end numbers.", Create("1", "2.5"));
+            Assert.Equal("Please enter integers only for the start and end numbers.", Create("1", "2147483648"));
             Assert.Empty(Directory.GetFileSystemEntries(folder));
+        }
+
+        [Fact]
+        public void NameThatCannotBeMadeIsReported()
+        {
+            ChooseFolder();
+            File.WriteAllText(Path.Combine(folder, "2"), "");
+            Assert.Contains(Path.Combine(folder, "2"), Create("1", "3"));
+            Assert.True(Directory.Exists(Path.Combine(folder, "1")));
+            Assert.False(Directory.Exists(Path.Combine(folder, "3")));
         }
 
         [Fact]
