@@ -24,8 +24,8 @@ namespace HashGuesser
         /// as most likely.
         /// </summary>
         string[] chars64 = { "SHA-256 (Most Likely)", "Gost", "Snefru" };
-        string[] chars96 = { "SHA-384", "Whirlpool" };
-        string[] chars128 = { "SHA-512" };
+        string[] chars96 = { "SHA-384" };
+        string[] chars128 = { "SHA-512", "Whirlpool" };
 
         /// <summary>
         /// InitializeComponent must run before textBoxHash or either button is used, because it

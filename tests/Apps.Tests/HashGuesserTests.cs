@@ -20,7 +20,8 @@ namespace Apps.Tests
         public void LengthPicksTheHashNames()
         {
             Assert.Equal("Possible hash matches: MD5, RIPEMD-128, NTLM, Tiger 128, ", Guess(new string('a', 32)));
-            Assert.Equal("Possible hash matches: SHA-384, Whirlpool, ", Guess(new string('a', 96)));
+            Assert.Equal("Possible hash matches: SHA-384, ", Guess(new string('a', 96)));
+            Assert.Equal("Possible hash matches: SHA-512, Whirlpool, ", Guess(new string('a', 128)));
         }
 
         [Fact]
