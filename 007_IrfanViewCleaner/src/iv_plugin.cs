@@ -33,6 +33,11 @@ namespace Irfan_View_Cleaner
             Target = "Irfan View";
             Type = "ini-cleaner";
             this.description_url = "http://www.plugins.example/plugin_info.php?id=1";
+            // Before the first save there is no config.ini, and nothing is configured yet.
+            if (!File.Exists(Directory + "\\config.ini"))
+            {
+                return;
+            }
             System.IO.StreamReader config = new System.IO.StreamReader(Directory + "\\config.ini");
             string line = "";
             string config_var = "";
@@ -83,7 +88,8 @@ namespace Irfan_View_Cleaner
 
                 // Skip the header and a two-character CRLF so only the entries are removed:
                 // "[MRUD]\r\nFile0=x\r\n[Open]" keeps "[MRUD]\r\n" and drops "File0=x\r\n".
-                int start = key_index + key.Length + 2;
+                // A header at the very end of the file has nothing after it to skip.
+                int start = Math.Min(key_index + key.Length + 2, iv_ini_contents.Length);
                 int end = 0;
 
                 // A section runs to the next '[' or to the end of the file.

@@ -37,6 +37,9 @@ namespace Apps.Tests
             Assert.True(Load("file_location = " + ini).is_configured());
             Assert.False(Load("file_location = " + ini + ".missing").is_configured());
             Assert.False(Load("").is_configured());
+            File.Delete(Path.Combine(folder, "config.ini"));
+            iv_plugin.iv_ini_file = "";
+            Assert.False(new iv_plugin(folder).is_configured());
         }
 
         [Fact]
