@@ -77,9 +77,12 @@ namespace Apps.Tests
             Find<CheckBox>("cb_MonthFolders").Checked = months;
             Find<MonthCalendar>("mc_exclusions").SetDate(new DateTime(2027, 1, 4));
             Ui.Click(form, "bt_AddDate");
+            // A folder of the same day without prepend and append, left by an earlier run.
+            string plain = expected.Split(' ').First(path => path.Contains("p")).Replace("p", "").Replace("s", "");
+            Directory.CreateDirectory(Path.Combine(baseDirectory, plain));
 
             Assert.Equal("Done!", Create());
-            Assert.Equal(expected, string.Join(" ", Entries().Where(path => path.StartsWith("base/")).Select(path => path.Substring(5))));
+            Assert.Equal(expected, string.Join(" ", Entries().Where(path => path.StartsWith("base/") && path != "base/" + plain).Select(path => path.Substring(5))));
             Assert.Equal(4, Find<ProgressBar>("pb_Status").Maximum);
             var days = expected.Split(' ').Where(path => path.Contains("p")).Select(path => path.Replace('/', '\\')).ToArray();
             string[] lines = File.ReadAllLines(log);
@@ -93,7 +96,7 @@ namespace Apps.Tests
             lines = File.ReadAllLines(log);
             Assert.Equal(days, lines.Where(line => line.EndsWith("existed") && line.Contains(" : ")).Select(line => line.Substring(4, line.LastIndexOf(" - ") - 4)));
             Assert.DoesNotContain(lines, line => line.EndsWith("created"));
-            Assert.Equal(expected.Split(' ').Length, Entries().Count(path => path.StartsWith("base/")));
+            Assert.Equal(expected.Split(' ').Length + 1, Entries().Count(path => path.StartsWith("base/")));
         }
 
         [Fact]
