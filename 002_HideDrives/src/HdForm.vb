@@ -24,7 +24,7 @@ Public Class HdForm
 
     Private Sub HideButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HdButton.Click
 
-        Dim run, ldata As Long
+        Dim mask, noDrives As Long
         Dim sel As Integer
         Dim selectdrive As String = CStr(DSList.SelectedItem)
 
@@ -32,23 +32,23 @@ Public Class HdForm
         If sel <> -1 Then
             ' The list index is the bit number: A: is bit 0, Z: is bit 25, and "All Drives" at
             ' index 26 stands for all of them, bits 0 to 25: 2^26 - 1 = 67108863.
-            run = 2.0 ^ sel
-            If sel = 26 Then run -= 1
+            mask = 2.0 ^ sel
+            If sel = 26 Then mask -= 1
 
             ' A missing NoDrives value reads as 0, meaning no drive is hidden.
-            ldata = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Policies\Explorer", "NoDrives", 0)
+            noDrives = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Policies\Explorer", "NoDrives", 0)
 
-            ' Hidden when every bit of run is set; e.g. NoDrives 12 with C: (run 4) is hidden.
-            If (ldata And run) = run Then
+            ' Hidden when every bit of mask is set; e.g. NoDrives 12 with C: (mask 4) is hidden.
+            If (noDrives And mask) = mask Then
                 If sel = 26 Then
                     PrLabel.Text = selectdrive + " Are Already Hidden.    "
                 Else
                     PrLabel.Text = "Drive " + selectdrive + " Is Already Hidden.          "
                 End If
             Else
-                ldata = ldata Or run
+                noDrives = noDrives Or mask
 
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Policies\Explorer", "NoDrives", ldata, Microsoft.Win32.RegistryValueKind.DWord)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Policies\Explorer", "NoDrives", noDrives, Microsoft.Win32.RegistryValueKind.DWord)
                 If sel = 26 Then
                     PrLabel.Text = "Status: " + selectdrive + " Are Hidden.   "
                 Else
@@ -71,27 +71,27 @@ Public Class HdForm
 
     Private Sub ShowButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShButton.Click
 
-        Dim run, ldata As Long
+        Dim mask, noDrives As Long
         Dim sel As Integer
         Dim selectdrive As String = CStr(DSList.SelectedItem)
 
         sel = DSList.SelectedIndex
         If sel <> -1 Then
-            run = 2.0 ^ sel
-            If sel = 26 Then run -= 1
+            mask = 2.0 ^ sel
+            If sel = 26 Then mask -= 1
 
-            ldata = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Policies\Explorer", "NoDrives", 0)
+            noDrives = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Policies\Explorer", "NoDrives", 0)
 
-            If (ldata And run) = 0 Then
+            If (noDrives And mask) = 0 Then
                 If sel = 26 Then
                     PrLabel.Text = selectdrive + " Are Already Visible.     "
                 Else
                     PrLabel.Text = "Drive " + selectdrive + " Is Already Visible.           "
                 End If
             Else
-                ldata = ldata And Not run
+                noDrives = noDrives And Not mask
 
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Policies\Explorer", "NoDrives", ldata, Microsoft.Win32.RegistryValueKind.DWord)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Policies\Explorer", "NoDrives", noDrives, Microsoft.Win32.RegistryValueKind.DWord)
                 If sel = 26 Then
                     PrLabel.Text = "Status: " + selectdrive + " Are Visible.  "
                 Else
