@@ -51,9 +51,6 @@ namespace HashGuesser
                 case 0:
                     MessageBox.Show("Please enter a hash!");
                     break;
-                // The text box starts out holding "Insert Hash Here", which is 16 characters.
-                // Clicking without editing therefore lands in the case for 16 and reports the
-                // MySQL entry.
                 case 4:
                     StringBuilder builder4 = new StringBuilder();
                     // Every name is followed by ", ", so the message ends with a trailing
@@ -83,6 +80,9 @@ namespace HashGuesser
                     }
                     MessageBox.Show("Possible hash matches: " + builder13);
                     break;
+                // The text box starts out holding "Insert Hash Here", which is 16 characters.
+                // Clicking without editing therefore lands in the case for 16 and reports the
+                // MySQL entry.
                 case 16:
                     StringBuilder builder16 = new StringBuilder();
                     foreach (string one16 in chars16)
